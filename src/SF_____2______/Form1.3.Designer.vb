@@ -1,0 +1,72 @@
+Namespace SFメモリ書換2_カメレオン
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Button_クリア1 As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Button_クリア6 As System.Windows.Forms.Button
+    Friend WithEvents Label_TITLE0 As System.Windows.Forms.Label
+    Friend WithEvents Button_クリア2 As System.Windows.Forms.Button
+    Friend WithEvents Label_TITLE1 As System.Windows.Forms.Label
+    Friend WithEvents Button_クリア4 As System.Windows.Forms.Button
+    Friend WithEvents Label_TITLE2 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMTOTAL As System.Windows.Forms.Label
+    Friend WithEvents Label_TITLE3 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMTOTAL As System.Windows.Forms.Label
+    Friend WithEvents Label_TITLE4 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label_TITLE5 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE7 As System.Windows.Forms.Label
+    Friend WithEvents Label_TITLE6 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE7 As System.Windows.Forms.Label
+    Friend WithEvents Label_TITLE7 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE6 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE6 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE5 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE0 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE5 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE1 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE4 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE2 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE4 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE3 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE3 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE4 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE3 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE5 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE2 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE6 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE2 As System.Windows.Forms.Label
+    Friend WithEvents Label_MODE7 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE1 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE1 As System.Windows.Forms.Label
+    Friend WithEvents Label_ROMSIZE0 As System.Windows.Forms.Label
+    Friend WithEvents Label_SRAMSIZE0 As System.Windows.Forms.Label
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox_ROMSRAM As System.Windows.Forms.GroupBox
+    Friend WithEvents Button_カセット交換 As System.Windows.Forms.Button
+    Friend WithEvents ListView_SFM_MENU As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents GroupBox_セーブデータ As System.Windows.Forms.GroupBox
+    Friend WithEvents Button_SRAM読込 As System.Windows.Forms.Button
+    Friend WithEvents Label_R_CRC As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_保存 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label_W_CRC As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Button_SRAM書込 As System.Windows.Forms.Button
+    Friend WithEvents Button_ROM情報取得 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox_ROM吸い出し As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton_SFC As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_SMC As System.Windows.Forms.RadioButton
+    Friend WithEvents Button_ROM吸出 As System.Windows.Forms.Button
+End Class
+End Namespace
