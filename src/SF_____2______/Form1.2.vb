@@ -30,7 +30,7 @@ Partial Public Class Form1
 
     Dim HiddeE0(255) As Byte
 
-    Dim Hidden_Sector(7, 2) As Integer
+    Friend Hidden_Sector(7, 2) As Integer
 
     ''' <summary>
     ''' Eight slots with four bytes each.
@@ -38,7 +38,7 @@ Partial Public Class Form1
     Dim SMC_GAME_CODE(7, 3) As Byte         'ゲームコード格納エリア
 
 
-    Dim ROM_SET(7) As Boolean               'ロム設定フラグ
+    Friend ROM_SET(7) As Boolean               'ロム設定フラグ
 
     ''' <summary>
     ''' Holds the eight slot arrays as Object so they can be reached by slot number.
@@ -51,7 +51,7 @@ Partial Public Class Form1
     ''' to 7.
     ''' </summary>
     Dim TB_ROMFILE_NAME(7) As TextBox
-    Dim TextBox_bitmap(7) As TextBox
+    Friend TextBox_bitmap(7) As TextBox
 
     Dim Label_TITLE(7) As Label
     Dim Label_MODE(7) As Label
@@ -379,9 +379,10 @@ Partial Public Class Form1
                 ' on its old one-byte array.
                 SMC_ROM_FILE0 = CType(file_read(FILENAME(0), SMC_ROM_FILE0), Byte())
                 ' SMC_ROM_FILE(0) points at the same array as SMC_ROM_FILE0; whenever one gets a
-                ' new array, the other must be reassigned as well, as done here.
-                SMC_ROM_FILE(0) = SMC_ROM_FILE0
+                ' new array, the other must be reassigned as well, as done here after 読込, which
+                ' replaces the array when it strips a copier header.
                 読込(SMC_ROM_FILE0, 0)
+                SMC_ROM_FILE(0) = SMC_ROM_FILE0
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -401,8 +402,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(1)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(1)) = ".SFC" Then
                 SMC_ROM_FILE1 = CType(file_read(FILENAME(1), SMC_ROM_FILE1), Byte())
-                SMC_ROM_FILE(1) = SMC_ROM_FILE1
                 読込(SMC_ROM_FILE1, 1)
+                SMC_ROM_FILE(1) = SMC_ROM_FILE1
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -423,8 +424,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(2)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(2)) = ".SFC" Then
                 SMC_ROM_FILE2 = CType(file_read(FILENAME(2), SMC_ROM_FILE2), Byte())
-                SMC_ROM_FILE(2) = SMC_ROM_FILE2
                 読込(SMC_ROM_FILE2, 2)
+                SMC_ROM_FILE(2) = SMC_ROM_FILE2
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -443,8 +444,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(3)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(3)) = ".SFC" Then
                 SMC_ROM_FILE3 = CType(file_read(FILENAME(3), SMC_ROM_FILE3), Byte())
-                SMC_ROM_FILE(3) = SMC_ROM_FILE3
                 読込(SMC_ROM_FILE3, 3)
+                SMC_ROM_FILE(3) = SMC_ROM_FILE3
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -463,8 +464,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(4)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(4)) = ".SFC" Then
                 SMC_ROM_FILE4 = CType(file_read(FILENAME(4), SMC_ROM_FILE4), Byte())
-                SMC_ROM_FILE(4) = SMC_ROM_FILE4
                 読込(SMC_ROM_FILE4, 4)
+                SMC_ROM_FILE(4) = SMC_ROM_FILE4
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -485,8 +486,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(5)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(5)) = ".SFC" Then
                 SMC_ROM_FILE5 = CType(file_read(FILENAME(5), SMC_ROM_FILE5), Byte())
-                SMC_ROM_FILE(5) = SMC_ROM_FILE5
                 読込(SMC_ROM_FILE5, 5)
+                SMC_ROM_FILE(5) = SMC_ROM_FILE5
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -506,8 +507,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(6)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(6)) = ".SFC" Then
                 SMC_ROM_FILE6 = CType(file_read(FILENAME(6), SMC_ROM_FILE6), Byte())
-                SMC_ROM_FILE(6) = SMC_ROM_FILE6
                 読込(SMC_ROM_FILE6, 6)
+                SMC_ROM_FILE(6) = SMC_ROM_FILE6
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")
@@ -527,8 +528,8 @@ Partial Public Class Form1
                       Or System.IO.Path.GetExtension(FILENAME(7)) = ".sfc" _
                       Or System.IO.Path.GetExtension(FILENAME(7)) = ".SFC" Then
                 SMC_ROM_FILE7 = CType(file_read(FILENAME(7), SMC_ROM_FILE7), Byte())
-                SMC_ROM_FILE(7) = SMC_ROM_FILE7
                 読込(SMC_ROM_FILE7, 7)
+                SMC_ROM_FILE(7) = SMC_ROM_FILE7
             End If
         Catch ex As Exception
             MsgBox("エラーが発生しました。現在の作業を中止します。", MsgBoxStyle.Critical, "エラー")

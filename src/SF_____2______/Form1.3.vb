@@ -17,7 +17,7 @@ Partial Public Class Form1
     '0   ROMが存在するか
     '-------------------------Index 0-7
 
-    Public Sub 読込(ROM_FILE() As Byte, ByVal INDEX As Integer)
+    Public Sub 読込(ByRef ROM_FILE() As Byte, ByVal INDEX As Integer)
         'ファイル名
         TB_ROMFILE_NAME(INDEX).Text = System.IO.Path.GetFileName(FILENAME(INDEX))
 
@@ -44,15 +44,12 @@ Partial Public Class Form1
             For ai As Integer = 512 To ROM_FILE.Length - 1
                 配列1A(ai - 512) = ROM_FILE(ai)
             Next
-            ' The parameter is passed ByVal, so ReDim rebinds only this local reference. The
-            ' caller keeps its 512-byte-longer array, and every later header write lands in this
-            ' copy.
+            ' The parameter is passed ByRef, so the caller's array is replaced by this one without
+            ' the header, and every later header write lands in it.
             ReDim ROM_FILE(配列1A.Length - 1)
             For ai As Integer = 0 To 配列1A.Length - 1
                 ROM_FILE(ai) = 配列1A(ai)
             Next
-            ' Only the local copy is replaced here, so the header-sized duplicate is no longer
-            ' referenced.
             ReDim 配列1A(0)
         End If
 

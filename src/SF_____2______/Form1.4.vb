@@ -3,6 +3,93 @@ Partial Public Class Form1
     Inherits Form
 
 #Region "SFメモリカード書換"
+    Private Sub Button_書換_Click(sender As Object, e As EventArgs) Handles Button_書換.Click
+        If ROM_SET(0) = False Then
+            MsgBox("「MENU / 0」にROMファイルをセットして下さい。", MsgBoxStyle.Exclamation, "ROMファイルエラー")
+            Exit Sub
+        End If
+
+        If MsgBox("SFメモリを書き換えますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question,
+               "書き換え") = vbNo Then
+            Exit Sub
+        End If
+
+        'セットされたROMを順に配置(各スロットは前のスロットのFブロック数の合計から)
+        Dim CUNT As Integer = 0
+        Dim F_TOTAL As Integer = 0
+        Do While CUNT <= 7 AndAlso ROM_SET(CUNT)
+            F_TOTAL += Hidden_Sector(CUNT, 1)
+            CUNT += 1
+        Loop
+        ReDim SFM_FILE_CONB(F_TOTAL * &H80000 - 1)
+        For i As Integer = 0 To SFM_FILE_CONB.Length - 1
+            SFM_FILE_CONB(i) = &HFF
+        Next
+        Dim F_ADDR As Integer = 0
+        For i As Integer = 0 To CUNT - 1
+            Dim ROM_FILE() As Byte = CType(SMC_ROM_FILE(i), Byte())
+            Array.Copy(ROM_FILE, 0, SFM_FILE_CONB, F_ADDR, ROM_FILE.Length)
+            F_ADDR += Hidden_Sector(i, 1) * &H80000
+        Next
+
+        If CUNT > 1 Then
+            マルチメニュー(CUNT)
+        End If
+        隠しセクター(CUNT)
+
+        '書込設定
+        If My.Settings.h_s_p_TF = True Then
+            Dim HS_P() As String = {My.Settings.h_s_p_01, My.Settings.h_s_p_03, My.Settings.h_s_p_05, My.Settings.h_s_p_07,
+                                    My.Settings.h_s_p_09, My.Settings.h_s_p_0B, My.Settings.h_s_p_0D, My.Settings.h_s_p_0F}
+            For i As Integer = 0 To 7
+                Hidden_Sector_C0(1 + i * 2) = CByte("&H" & HS_P(i))
+            Next
+        End If
+        If My.Settings.h_s_MSG_TF = True Then
+            Dim HS_MSG() As Byte = System.Text.Encoding.GetEncoding(932).GetBytes(My.Settings.h_s_MSG_ST)
+            ReDim Preserve HS_MSG(15)
+            Array.Copy(HS_MSG, 0, Hidden_Sector_C0, &HF0, 16)
+        End If
+        If My.Settings.menu_law_TF = True AndAlso CUNT > 1 Then
+            Dim LAW() As String = {My.Settings.menu_law_0, My.Settings.menu_law_1, My.Settings.menu_law_2, My.Settings.menu_law_3, My.Settings.menu_law_4}
+            For i As Integer = 0 To CUNT - 1
+                For i2 As Integer = 0 To 4
+                    SFM_FILE_CONB(&H601D4 + i * &H2000 + i2) = CByte(AscW(LAW(i2)))
+                Next
+            Next
+        End If
+
+        'メニュー/セクター保存(書き込まない)
+        If メニュー保存 = True Then
+            Dim MENU_FILE(&H7FFFF) As Byte
+            Array.Copy(SFM_FILE_CONB, 0, MENU_FILE, 0, MENU_FILE.Length)
+            ファイル保存(MENU_FILE, "MENU PROGRAM", "smcファイル|*.smc")
+            ファイル保存(Hidden_Sector_C0, "ブートセクター", "")
+            Exit Sub
+        End If
+
+        ボタンイネーブル(False)
+
+        LIST_MSG("■SFメモリ 書換開始")
+        LIST_MSG("")
+
+        フラッシュ書込み(SFM_FILE_CONB, Hidden_Sector_C0, Hidden_Sector_E0, True)
+
+        If カセット認識エラー = True Then
+            ボタンイネーブル(True)
+            Exit Sub
+        End If
+
+        SRAMクリア()
+
+        LIST_MSG("")
+        書き換えCRC判定("正常に書き換えられました")
+        LIST_MSG("")
+        LIST_MSG("■SFメモリ 書換終了")
+        LIST_MSG("")
+
+        ボタンイネーブル(True)
+    End Sub
 #End Region
 
 #Region "SFメモリカード書換.書換中管理"

@@ -440,6 +440,7 @@ Partial Public Class Form1
 
                 If カセット認識エラー = True Then
                     カセット交換ポート設定()
+                    ボタンイネーブル(True)
                     Exit Sub
                 End If
 

@@ -90,7 +90,7 @@ Public Class ブートセクター情報
 
                 ' ListView fills columns by position, so this array's order decides which header
                 ' each value appears under.
-                Dim rowcontents() As String = {i, ブートブロック開始位置(i), Bブロック開始位置(i), ブートブロック数(i), Fブロック開始位置(i), マッピング(i)}
+                Dim rowcontents() As String = {i, ブートブロック開始位置(i), Fブロック開始位置(i), ブートブロック数(i), Bブロック開始位置(i), マッピング(i)}
                 ListView_ブートセクター.Items.Add(New System.Windows.Forms.ListViewItem(rowcontents))
 
 
