@@ -95,6 +95,8 @@ Friend Module Ui
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                            If f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f) AndAlso queue.Count > 0 Then
                                                handled.Add(f)
+                                               Dim shown As Form = f
+                                               AddHandler f.VisibleChanged, Sub() If Not shown.Visible Then handled.Remove(shown)
                                                Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                                seen.Add(f.Text & ":" & If(text Is Nothing, "", CStr(text.GetValue(f))))
                                                queue.Dequeue()(f)
