@@ -13,7 +13,7 @@ Friend Module Roms
         Text.Encoding.ASCII.GetBytes(title.PadRight(21)).CopyTo(data, h)
         data(h + &H15) = map
         data(h + &H16) = If(sram > 0, CByte(2), CByte(0))
-        data(h + &H17) = CByte(7 + Math.Log(size \ &H20000, 2))
+        data(h + &H17) = CByte(7 + Math.Log(size / &H20000, 2))
         data(h + &H18) = sram
         data(h + &H19) = 0
         data(h + &H1A) = &H33

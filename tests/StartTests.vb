@@ -15,4 +15,22 @@ Public Class StartTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub A_second_copy_is_refused()
+        Run(Sub()
+                ' Another process under this process's name, as a second copy of the program is.
+                Dim copy = IO.Path.Combine(Folder, Process.GetCurrentProcess().ProcessName)
+                IO.File.Copy("/bin/sleep", copy)
+                Using other = Process.Start(copy, "30")
+                    Try
+                        Dim seen = Answer(AddressOf Main.Show, Yes)
+                        Assert.Equal({"SFメモリ書換:多重起動はできません。"}, seen)
+                        Assert.False(Main.Visible)
+                    Finally
+                        other.Kill()
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
 End Class

@@ -99,7 +99,8 @@ Friend Module Ui
                                                AddHandler f.VisibleChanged, Sub() If Not shown.Visible Then handled.Remove(shown)
                                                Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                                seen.Add(f.Text & ":" & If(text Is Nothing, "", CStr(text.GetValue(f))))
-                                               queue.Dequeue()(f)
+                                               Dim reply = queue.Dequeue()
+                                               f.BeginInvoke(Sub() reply(shown))
                                                Exit For
                                            End If
                                        Next
