@@ -68,7 +68,8 @@ Public Module 共通
     End Function
 
     Public Function ファイル保存(ByVal DATA() As Byte, ByVal NAME As String, ByVal FILTER As String) As Boolean
-        Form1.SaveFileDialog1.FileName = NAME
+        ' A title read from a cassette is padded with NUL bytes; the name ends at the first one.
+        Form1.SaveFileDialog1.FileName = NAME.Split(ChrW(0))(0)
         Form1.SaveFileDialog1.Filter = If(FILTER = "", "すべてのファイル|*.*", FILTER)
         If Form1.SaveFileDialog1.ShowDialog(Form1) <> DialogResult.OK Then Return False
         IO.File.WriteAllBytes(Form1.SaveFileDialog1.FileName, DATA)
