@@ -98,6 +98,7 @@ Public Module 共通
 
     'ReadData(0～SIZE-1)を16バイト毎にダンプ表示(アドレスはADDRから)
     Public Sub ダンプ表示2(ByVal ADDR As Integer, ByVal SIZE As Integer)
+        Form1.ListView1.BeginUpdate()
         For LINE As Integer = 0 To SIZE - 1 Step 16
             Dim HEX_STR As String = ""
             Dim CHR_STR As String = ""
@@ -107,6 +108,7 @@ Public Module 共通
             Next
             LIST_MSG(Hex(ADDR + LINE).PadLeft(6, "0"c) & " : " & HEX_STR.PadRight(48) & ": " & CHR_STR)
         Next
+        Form1.ListView1.EndUpdate()
     End Sub
 
     Public Sub プログレスバー設定1(ByVal MIN As Integer, ByVal MAX As Integer)
