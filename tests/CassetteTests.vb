@@ -1,16 +1,12 @@
 Public Class CassetteTests
 
-    Private Shared Function Rows() As String()
-        Return Main.ListView_SFM_MENU.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text.TrimEnd(ChrW(0), " "c)))).ToArray()
-    End Function
-
     <Fact>
     Public Sub ROM_information_lists_a_single_game_and_unknown_cassettes()
         Run(Sub()
                 Connect()
                 Main.TabControl1.SelectedIndex = 1
                 Main.Button_ROM情報取得.PerformClick()
-                Assert.Equal({"0|不明|----|-|-"}, Rows())
+                Assert.Equal({"0|不明|----|-|-"}, RowsOf(Main.ListView_SFM_MENU))
                 Assert.Contains("ROM情報 不明", Log())
                 Assert.False(Main.GroupBox_ROM吸い出し.Enabled)
 
@@ -19,12 +15,12 @@ Public Class CassetteTests
                 Answer(AddressOf Main.Button_書換.PerformClick, Yes)
                 Main.TabControl1.SelectedIndex = 1
                 Main.Button_ROM情報取得.PerformClick()
-                Assert.Equal({"0|GAME ONE|LoROM|2|1"}, Rows())
+                Assert.Equal({"0|GAME ONE|LoROM|2|1"}, RowsOf(Main.ListView_SFM_MENU))
                 Assert.True(Main.GroupBox_ROM吸い出し.Enabled)
                 Assert.False(Main.Button_ROM情報取得.Enabled)
 
                 Main.Button_カセット交換.PerformClick()
-                Assert.Empty(Rows())
+                Assert.Empty(RowsOf(Main.ListView_SFM_MENU))
                 Assert.True(Main.Button_ROM情報取得.Enabled)
                 Assert.Contains("カセットを交換してください。", Log())
             End Sub)
@@ -73,10 +69,7 @@ Public Class CassetteTests
                 WriteThree()
                 ' Game 1's save (LoROM, 1 B block from the first) as the cassette holds it.
                 Dim data = Enumerable.Range(0, &H800).Select(Function(i) CByte(i * 13 And &HFF)).ToArray()
-                Using f As New IO.FileStream(Cassette, IO.FileMode.Open)
-                    f.Position = &H306000
-                    f.Write(data, 0, data.Length)
-                End Using
+                Poke(&H306000, data)
                 Main.TabControl1.SelectedIndex = 1
                 Main.Button_ROM情報取得.PerformClick()
                 Main.ListView_SFM_MENU.Items(0).Selected = True

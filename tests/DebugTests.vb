@@ -102,10 +102,7 @@ Public Class DebugTests
     Public Sub IO_read_logs_2400_to_2407()
         Run(Sub()
                 Connect()
-                Using f As New IO.FileStream(Cassette, IO.FileMode.Open)
-                    f.Position = &H2401
-                    f.Write({1, 2, 3, 4, 5, 6, &HA7}, 0, 7)
-                End Using
+                Poke(&H2401, New Byte() {1, 2, 3, 4, 5, 6, &HA7})
                 Click(Main.デバッグ_IO24002407読込)
                 Assert.Contains("2400 : 00" & vbLf & "2401 : 01" & vbLf & "2402 : 02", Log())
                 Assert.Contains("2407 : A7", Log())

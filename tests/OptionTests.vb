@@ -1,19 +1,8 @@
 Public Class OptionTests
 
-    Private Shared Function RowsOf(list As ListView) As String()
-        Return list.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text.TrimEnd(ChrW(0), " "c)))).ToArray()
-    End Function
-
     Private Shared Function Sjis(value As String) As Byte()
         Return Text.Encoding.GetEncoding(932).GetBytes(value)
     End Function
-
-    Private Shared Sub Poke(offset As Integer, data() As Byte)
-        Using f As New IO.FileStream(Cassette, IO.FileMode.Open)
-            f.Position = offset
-            f.Write(data, 0, data.Length)
-        End Using
-    End Sub
 
     Private Shared Function Backup() As String
         Dim path = IO.Path.Combine(Folder, "backup.sfb")
@@ -66,6 +55,30 @@ Public Class OptionTests
                     Assert.True(Main.GroupBox_書き換え.Enabled)
                 Next
                 Assert.All(CassetteBytes(&HC00000, &H1000), Sub(b) Assert.Equal(&HFF, b))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_cassette_taken_out_mid_restore_or_write_gives_the_menus_back()
+        Run(Sub()
+                Connect()
+                Dim path = Backup()
+                Dim takeOut As Func(Of Action(Of Form), Action(Of Form)) = Function(reply) Sub(f)
+                                                                                            OtherKind()
+                                                                                            reply(f)
+                                                                                        End Sub
+                Dim seen = Answer(AddressOf Main.復元ToolStripMenuItem.PerformClick, Yes, takeOut(FileName(path)), Yes)
+                Assert.Equal("カセット認識エラー", seen(2).Split(":"c)(0))
+                Assert.True(Main.GroupBox_書き換え.Enabled)
+
+                IO.File.Delete(Cassette)
+                Main.PIC32切断ToolStripMenuItem.PerformClick()
+                Main.PIC32接続ToolStripMenuItem.PerformClick()
+                Drop(0, Save("one.sfc", Game1))
+                seen = Answer(AddressOf Main.Button_書換.PerformClick, takeOut(Yes), Yes)
+                Assert.Equal("カセット認識エラー", seen(1).Split(":"c)(0))
+                Assert.True(Main.GroupBox_書き換え.Enabled)
+                Assert.DoesNotContain("■SFメモリ 書換終了", Log())
             End Sub)
     End Sub
 

@@ -75,6 +75,14 @@ Friend Module Roms
         IO.File.WriteAllBytes(Cassette, bus)
     End Sub
 
+    ''' <summary>Writes bytes into the cassette file at an offset.</summary>
+    Public Sub Poke(offset As Integer, data() As Byte)
+        Using f As New IO.FileStream(Cassette, IO.FileMode.Open)
+            f.Position = offset
+            f.Write(data, 0, data.Length)
+        End Using
+    End Sub
+
     Public Function At(address As Integer, data() As Byte) As KeyValuePair(Of Integer, Byte())
         Return New KeyValuePair(Of Integer, Byte())(address, data)
     End Function

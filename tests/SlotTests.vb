@@ -103,7 +103,7 @@ Public Class SlotTests
                 Dim rows As String() = Nothing
                 Dim read As Action(Of Form) =
                     Sub(f)
-                        rows = CType(f, ゲームリストプレビュー).ListView_プレビュー.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToArray()
+                        rows = RowsOf(CType(f, ゲームリストプレビュー).ListView_プレビュー)
                         f.Close()
                     End Sub
                 Answer(AddressOf Main.Button_プレビュー.PerformClick, read)

@@ -51,6 +51,11 @@ Friend Module Ui
         Return Main
     End Function
 
+    ''' <summary>A list's rows, each its cells joined with |, less their NUL and space padding.</summary>
+    Public Function RowsOf(list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text.TrimEnd(ChrW(0), " "c)))).ToArray()
+    End Function
+
     Public Function Log() As String
         Return String.Join(vbLf, Main.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
     End Function

@@ -1,9 +1,5 @@
 Public Class WriteTests
 
-    Private Shared Function Rows(list As ListView) As String()
-        Return list.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text.TrimEnd(ChrW(0), " "c)))).ToArray()
-    End Function
-
     <Fact>
     Public Sub A_menu_and_two_games_are_written_and_read_back()
         Run(Sub()
@@ -16,7 +12,7 @@ Public Class WriteTests
 
                 Main.TabControl1.SelectedIndex = 1
                 Main.Button_ROM情報取得.PerformClick()
-                Assert.Equal({"0|マルチメニュー|LoROM|1|0", "1|ゲーム１|LoROM|2|1", "2|GAME 2|HiROM|1|4"}, Rows(Main.ListView_SFM_MENU))
+                Assert.Equal({"0|マルチメニュー|LoROM|1|0", "1|ゲーム１|LoROM|2|1", "2|GAME 2|HiROM|1|4"}, RowsOf(Main.ListView_SFM_MENU))
 
                 Main.ListView_SFM_MENU.Items(2).Selected = True
                 Dim path = IO.Path.Combine(Folder, "back.smc")

@@ -203,11 +203,7 @@ Public Module ChameleonUsb
 
     Private Sub Program(f As CassetteFile, addr As Integer, value As Byte)
         Dim t As Integer = Translate(f, addr)
-        If f.OtherKind OrElse t < FLASH_BASE Then
-            f(t) = value
-        Else
-            f(t) = f(t) And value
-        End If
+        f(t) = If(f.OtherKind OrElse t < FLASH_BASE, value, f(t) And value)
     End Sub
 
     ' The cassette file for one command: 4 KiB pages read as they are touched, and the changed
