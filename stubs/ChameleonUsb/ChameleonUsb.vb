@@ -3,8 +3,6 @@
 ' the four DLL functions that the program calls and does what ../shared/device.md says: the
 ' commands, a cassette file (CHAMELEON_CASSETTE, else cassette.bin in the working folder), the
 ' two flash chips' command cycles, the mapper register &H2400 and its ROM and SRAM windows.
-Imports System.IO
-
 Public Module ChameleonUsb
 
     Private Const FLASH_BASE As Integer = &HC00000
