@@ -18,6 +18,9 @@ Friend Module Ui
     Public Sub Run(body As Action)
         Folder = IO.Path.Combine(IO.Path.GetTempPath(), "sfm-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Folder)
+        ' Mono's file dialog falls back to the desktop when the folder it last showed is gone, and
+        ' shows a box that no test answers when the desktop is missing too.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         Environment.SetEnvironmentVariable("CHAMELEON_CASSETTE", Cassette)
         Dim err As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
         Dim t As New Threading.Thread(Sub()
