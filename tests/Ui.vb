@@ -35,11 +35,43 @@ Friend Module Ui
                                 End Try
                             End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
+        FinalizerGate.Close()
         t.Start()
         t.Join()
+        FinalizerGate.Open.Set()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         IO.Directory.Delete(Folder, True)
         err?.Throw()
     End Sub
+
+    ''' <summary>
+    ''' Holds the finalizer thread while a test runs: libgdiplus frees fonts and regions there
+    ''' unsafely while the test's thread draws (heap corruption, seen now and then). What a test
+    ''' leaves is freed after it.
+    ''' </summary>
+    Private Class FinalizerGate
+        Public Shared ReadOnly Open As New Threading.ManualResetEventSlim()
+        Private Shared ReadOnly Entered As New Threading.ManualResetEventSlim()
+
+        Public Shared Sub Close()
+            Open.Reset()
+            Entered.Reset()
+            Do
+                Hold()
+                GC.Collect()
+            Loop Until Entered.Wait(100)
+        End Sub
+
+        Private Shared Sub Hold()
+            Dim gate As New FinalizerGate()
+        End Sub
+
+        Protected Overrides Sub Finalize()
+            Entered.Set()
+            Open.Wait()
+        End Sub
+    End Class
 
     Public ReadOnly Property Cassette As String
         Get
