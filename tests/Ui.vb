@@ -38,9 +38,7 @@ Friend Module Ui
         FinalizerGate.Close()
         t.Start()
         t.Join()
-        FinalizerGate.Open.Set()
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        FinalizerGate.Release()
         IO.Directory.Delete(Folder, True)
         err?.Throw()
     End Sub
@@ -51,7 +49,7 @@ Friend Module Ui
     ''' leaves is freed after it.
     ''' </summary>
     Private Class FinalizerGate
-        Public Shared ReadOnly Open As New Threading.ManualResetEventSlim()
+        Private Shared ReadOnly Open As New Threading.ManualResetEventSlim()
         Private Shared ReadOnly Entered As New Threading.ManualResetEventSlim()
 
         Public Shared Sub Close()
@@ -61,6 +59,12 @@ Friend Module Ui
                 Hold()
                 GC.Collect()
             Loop Until Entered.Wait(100)
+        End Sub
+
+        Public Shared Sub Release()
+            Open.Set()
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
         End Sub
 
         Private Shared Sub Hold()
