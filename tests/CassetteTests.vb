@@ -99,6 +99,9 @@ Public Class CassetteTests
                 Assert.Equal(data.Take(&H1800), CassetteBytes(&H306800, &H1800))
                 Assert.Equal(data.Skip(&H1800), CassetteBytes(&H316000, &H800))
                 Assert.All(CassetteBytes(&H306000, &H800), Sub(b) Assert.Equal(0, b))
+                ' A cancelled file dialog sets the ports back for a cassette change.
+                Answer(AddressOf Main.Button_SRAM書込.PerformClick, No)
+                Assert.Equal(CByte(&HFF), GetType(ChameleonUsb).GetField("Control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
             End Sub)
     End Sub
 

@@ -83,6 +83,7 @@ Public Class DebugTests
                 Bank("82")
                 ' Game 2 is HiROM: bank 00, 8000 is its offset &H8000.
                 Assert.Contains(String.Join(" ", Game2.Skip(&H8000).Take(16).Select(Function(b) b.ToString("X2"))), Log())
+                Assert.Equal("入力エラー", Answer(Sub() Bank("G"), Yes).Single().Split(":"c)(0))
             End Sub)
     End Sub
 
@@ -132,6 +133,8 @@ Public Class DebugTests
                 dialog.Button_読込.PerformClick()
                 Assert.Equal("FEA8A821", dialog.Label_R_SFC.Text)
                 Assert.Contains("E000F0 : " & String.Join(" ", Enumerable.Repeat("FF", 16)), Log())
+                dialog.TextBox_SFC_R_SIZE.Text = ""
+                Assert.Equal("入力エラー", Answer(AddressOf dialog.Button_読込.PerformClick, Yes).Single().Split(":"c)(0))
             End Sub)
     End Sub
 

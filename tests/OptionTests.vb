@@ -159,6 +159,11 @@ Public Class OptionTests
                                                                                           End Sub)
                 Assert.Equal("99/12/31 23:59:59", dateText)
                 Assert.Equal({"0|1|0|0|0|LoROM", "1|2|1|1|0|LoROM", "2|1|3|4|1|HiROM"}, rows)
+                ' The other version's window puts each value under the same column.
+                Using other As New SFメモリ書換2.ブートセクター情報()
+                    other.Show()
+                    Assert.Equal(rows, RowsOf(other.ListView_ブートセクター))
+                End Using
             End Sub)
     End Sub
 

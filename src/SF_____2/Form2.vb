@@ -13,10 +13,13 @@ Public Class ROM読込
             Form1.ListView1.Items.Clear()
         End If
 
-        ' The text is parsed as hex, so "C00000" becomes 12582912; empty or non-hex text throws
-        ' here, before anything is read.
-        sfc_r_addr = CInt("&H" + Trim(TextBox_SFC_R_ADDR.Text))
-        sfc_r_size = CInt("&H" + Trim(TextBox_SFC_R_SIZE.Text))
+        ' The text is parsed as hex, so "C00000" becomes 12582912; empty or non-hex text is
+        ' refused with a message, before anything is read.
+        If Not Integer.TryParse(Trim(TextBox_SFC_R_ADDR.Text), Globalization.NumberStyles.HexNumber, Nothing, sfc_r_addr) OrElse
+           Not Integer.TryParse(Trim(TextBox_SFC_R_SIZE.Text), Globalization.NumberStyles.HexNumber, Nothing, sfc_r_size) Then
+            MsgBox("ADDRとSIZEを16進数で入力してください。", vbExclamation, "入力エラー")
+            Exit Sub
+        End If
 
         Label_R_SFC.Text = "読込中"
         ' Lets the label repaint before the read blocks the UI thread.

@@ -73,7 +73,9 @@ Public Class ブートセクター情報
                 Bstart_p(i) = hou(4)
 
                 '' LISTに表示
-                Dim item() As String = {i, Fstart_p(i), Bstart_p(i), Fblock_su(i), Bblock_su(i), rom_mode(i)}
+                ' From Hideen_MRS, Fstart_p holds the F block count, Bblock_su the F start and
+                ' Fblock_su the B block count; each goes under its own column.
+                Dim item() As String = {i, Fstart_p(i), Bblock_su(i), Fblock_su(i), Bstart_p(i), rom_mode(i)}
                 Me.ListView_ブートセクター.Items.Add(New ListViewItem(item))
             End If
         Next

@@ -395,7 +395,7 @@ Partial Public Class Form1
                     ' A HiROM map byte in the LoROM header area, with a size byte of 7 to 13, is
                     ' taken as an interleaved image and refused. This title is exempt from the
                     ' test.
-                    If ROM_FILE(&H7FD5) = &H21 OrElse ROM_FILE(&H7FD8) = &H31 Then
+                    If ROM_FILE(&H7FD5) = &H21 OrElse ROM_FILE(&H7FD5) = &H31 Then
                         If ROM_FILE(&H7FD7) > 6 AndAlso ROM_FILE(&H7FD7) < 14 Then
                             MsgBox("ファイル名：" & System.IO.Path.GetFileName(FILENAME(INDEX)) & vbNewLine & _
                                    "形式：インターリーブ" & vbNewLine & vbNewLine & _
@@ -417,7 +417,9 @@ Partial Public Class Form1
                     ' read only after the modal dialog returns.
                     ROMサイズ手動 = ROM_FILE.Length
                     ファイル名手動 = System.IO.Path.GetFileName(FILENAME(INDEX))
-                    Call New 手動設定().ShowDialog(Me)
+                    Using dialog As New 手動設定()
+                        dialog.ShowDialog(Me)
+                    End Using
                 End If
 
                 If 手動設定_TF = True Then

@@ -483,6 +483,8 @@ Partial Public Class Form1
                 ボタンイネーブル(True)
                 カセット交換ポート設定()
             End If
+        Else
+            カセット交換ポート設定()
         End If
 
     End Sub

@@ -49,7 +49,7 @@ Partial Public Class Form1
         Dim MODE As Integer
         ' Any nonzero Hideen_MODE takes the second branch.
         If Hideen_MODE(Select_No) = 0 Then                              'MODE 0:SRAM(Msb) 1:EEP(Bit) 2:SRAM(Lsb)
-            MODE = 1                                                    'MODE 0:SRAM(Msb) 1:EEP(Bit) 2:SRAM(Lsb)
+            MODE = 0                                                    'MODE 0:SRAM(Msb) 1:EEP(Bit) 2:SRAM(Lsb)
             ROM_ADj = &H700000
         Else
             MODE = 2
@@ -162,9 +162,11 @@ Partial Public Class Form1
         ' bytes and a longer one is cut off, so the written data and its CRC always cover exactly
         ' the block size.
         Call 書き込むファイル("srmファイル|*.srm")
-        ' With no file loaded, the write ends here, before anything is sent to the cartridge.
+        ' With no file loaded, the write ends here, before anything is sent to the cartridge, and
+        ' the ports are set back for a cassette change.
         If ファイルデータ = False Then
             Call イネーブル設定2(True)
+            Call カセット交換ポート設定()                               '(IO設定処理)
             Exit Sub
         End If
 

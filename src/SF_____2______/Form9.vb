@@ -228,7 +228,10 @@ Public Class 手動設定
         Dim s As String = TextBox_ROM_TITLE_手動.Text
         ' Code page 932 is Shift JIS, so a full-width character takes 2 bytes. MaxLength 14 counts
         ' characters, not bytes, so for example 10 full-width characters give 20 bytes and are cut
-        ' to the first 14 here.
+        ' to the first 14 here; a character that would be split there is dropped whole.
+        Do While System.Text.Encoding.GetEncoding(932).GetByteCount(s) > 14
+            s = s.Remove(s.Length - 1)
+        Loop
         Dim byteArray As Byte() = System.Text.Encoding.GetEncoding(932).GetBytes(s)
         If byteArray.Length > 14 Then
             ReDim Preserve byteArray(13)
@@ -488,7 +491,7 @@ Public Class 手動設定
 
         num_header_ver = header_ver + 1
 
-        If num_header_ver > 9 Then
+        If num_header_ver > 10 Then
             num_header_ver = 1
         End If
 

@@ -10,10 +10,15 @@ Public Class ROM読込
         End If
 
         '(2) 読込開始アドレス & サイズ 取得
-        Dim ADDR_FROM As Integer = CInt("&H" & Trim(TextBox_SFC_R_ADDR.Text))
+        Dim ADDR_FROM As Integer
+        Dim SIZE As Integer
         ' Both boxes are parsed as hex with at most 6 digits, so FFFFFF fits in an Integer; empty
-        ' or non-hex text throws here, before any read.
-        Dim SIZE As Integer = CInt("&H" & Trim(TextBox_SFC_R_SIZE.Text))
+        ' or non-hex text is refused with a message, before any read.
+        If Not Integer.TryParse(Trim(TextBox_SFC_R_ADDR.Text), Globalization.NumberStyles.HexNumber, Nothing, ADDR_FROM) OrElse
+           Not Integer.TryParse(Trim(TextBox_SFC_R_SIZE.Text), Globalization.NumberStyles.HexNumber, Nothing, SIZE) Then
+            MsgBox("ADDRとSIZEを16進数で入力してください。", vbExclamation, "入力エラー")
+            Exit Sub
+        End If
 
 
         Label_R_SFC.Text = "読込中"

@@ -10,8 +10,11 @@ Public Class SFメモリバンク設定
 
 
         ' The box takes at most two uppercase characters, so valid input gives 0 to 255; empty or
-        ' non-hex text throws here.
-        set_data = CInt("&H" + TextBox_SFM_DATA.Text)
+        ' non-hex text is refused with a message before anything is sent.
+        If Not Integer.TryParse(TextBox_SFM_DATA.Text, Globalization.NumberStyles.HexNumber, Nothing, set_data) Then
+            MsgBox("DATAを16進数で入力してください。", vbExclamation, "入力エラー")
+            Exit Sub
+        End If
 
 
         IO基本設定()

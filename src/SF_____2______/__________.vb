@@ -106,7 +106,7 @@ Public Class スーファミターボ読書
         ' first.
         SIDE = ListView1.SelectedItems(0).Index
         TITLE = ListView1.Items(SIDE).SubItems(1).Text
-        If SUFAMI_TURBO(SIDE, 1) = &HFF Then
+        If SUFAMI_TURBO(SIDE, 1) = &HFF OrElse SUFAMI_TURBO(SIDE, 1) = 0 Then
             MsgBox("セーブがありません。(SRAM=0)", MsgBoxStyle.Exclamation, "セーブエラー")
             Exit Sub
         End If
@@ -164,7 +164,7 @@ Public Class スーファミターボ読書
             Exit Sub
         End If
         SIDE = ListView1.SelectedItems(0).Index
-        If SUFAMI_TURBO(SIDE, 1) = &HFF Then
+        If SUFAMI_TURBO(SIDE, 1) = &HFF OrElse SUFAMI_TURBO(SIDE, 1) = 0 Then
             MsgBox("セーブがありません。(SRAM=0)", MsgBoxStyle.Exclamation, "セーブエラー")
             Exit Sub
         End If
