@@ -101,7 +101,7 @@ Public Class CassetteTests
                 Assert.All(CassetteBytes(&H306000, &H800), Sub(b) Assert.Equal(0, b))
                 ' A cancelled file dialog sets the ports back for a cassette change.
                 Answer(AddressOf Main.Button_SRAM書込.PerformClick, No)
-                Assert.Equal(CByte(&HFF), GetType(ChameleonUsb).GetField("Control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+                Assert.Equal(CByte(&HFF), CByte(GetType(ChameleonUsb).GetField("Control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)))
             End Sub)
     End Sub
 

@@ -229,12 +229,12 @@ Public Class 手動設定
         ' Code page 932 is Shift JIS, so a full-width character takes 2 bytes. MaxLength 14 counts
         ' characters, not bytes, so for example 10 full-width characters give 20 bytes and are cut
         ' to the first 14 here; a character that would be split there is dropped whole.
-        Do While System.Text.Encoding.GetEncoding(932).GetByteCount(s) > 14
-            s = s.Remove(s.Length - 1)
-        Loop
         Dim byteArray As Byte() = System.Text.Encoding.GetEncoding(932).GetBytes(s)
         If byteArray.Length > 14 Then
-            ReDim Preserve byteArray(13)
+            Do While System.Text.Encoding.GetEncoding(932).GetByteCount(s) > 14
+                s = s.Remove(s.Length - 1)
+            Loop
+            byteArray = System.Text.Encoding.GetEncoding(932).GetBytes(s)
         Else
             ' Keeps the array at its own length. When called from Button_OK_Click the title is not
             ' empty, because エラー rejects an empty title.
