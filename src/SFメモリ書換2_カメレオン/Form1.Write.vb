@@ -124,15 +124,15 @@ Partial Public Class Form1
     Public Function BSROM_SMC_SIZE(ByVal ROM_FILE() As Byte, ByVal ADDR As Integer) As Byte
         Select Case ROM_FILE(ADDR)
             Case Is = 1, 2, 4, 8, 16, 32, 64, 128   '1Mbit
-                Return CByte(7)
+                Return 7
             Case Is = 3, 5, 6, 9, 10, 12, 17, 18, 20, 24, 33, 34, 36, 40, 48, 65, 66, 68, 72, 80, 96, 129, 130, 132, 136, 144, 160, 192    '2Mbit
-                Return CByte(8)
+                Return 8
             Case Is = 15, 23, 27, 29, 30, 39, 43, 45, 46, 51, 53, 54, 57, 58, 60, 71, 75, 77, 78, 83, 85, 86, 89, 90, 92, 99, 101, 102, 105, 106, 108, 113, 114, 116, 120, 135, 139, 141, 142, 147, 149, 150, 153, 154, 156, 163, 165, 166, 169, 170, 172, 177, 178, 180, 184, 195, 197, 198, 201, 202, 204, 209, 210, 212, 216, 225, 226, 228, 232, 240   '4Mbit
-                Return CByte(9)
+                Return 9
             Case Is = 255
-                Return CByte(10)
+                Return 10
             Case Else
-                Return CByte(10)
+                Return 10
         End Select
     End Function
 
@@ -205,37 +205,37 @@ Partial Public Class Form1
         B_FILE_SUB = B_FILE_TOTAL
         B_FILE_TOTAL = 0
         Select Case SIZE
-            Case Is = CInt(786432)      '0.75MB
-                For i = 524288 To CInt("&HBFFFF")
+            Case Is = 786432      '0.75MB
+                For i = 524288 To &HBFFFF
                     B_FILE_TOTAL += ROMDATA(i)
                 Next i
                 B_FILE_SUB += B_FILE_TOTAL
-            Case Is = CInt(1310720)    '1.25MB
+            Case Is = 1310720    '1.25MB
                 For i2 = 0 To 2
-                    For i = 1048576 To CInt("&H13FFFF")
+                    For i = 1048576 To &H13FFFF
                         B_FILE_TOTAL += ROMDATA(i)
                     Next i
                 Next i2
                 B_FILE_SUB += B_FILE_TOTAL
-            Case Is = CInt(1572864)     '1.5MB
-                For i = 1048576 To CInt("&H17FFFF")
+            Case Is = 1572864     '1.5MB
+                For i = 1048576 To &H17FFFF
                     B_FILE_TOTAL += ROMDATA(i)
                 Next i
                 B_FILE_SUB += B_FILE_TOTAL
-            Case Is = CInt(2621440)    '2.5MB
+            Case Is = 2621440    '2.5MB
                 For i2 = 0 To 2
-                    For i = 2097152 To CInt("&H27FFFF")
+                    For i = 2097152 To &H27FFFF
                         B_FILE_TOTAL += ROMDATA(i)
                     Next i
                 Next i2
                 B_FILE_SUB += B_FILE_TOTAL
-            Case Is = CInt(3145728)     '3.0MB
-                For i = 2097152 To CInt("&H2FFFFF")
+            Case Is = 3145728     '3.0MB
+                For i = 2097152 To &H2FFFFF
                     B_FILE_TOTAL += ROMDATA(i)
                 Next i
                 B_FILE_SUB += B_FILE_TOTAL
-            Case Is = CInt(3670016)     '3.5MB
-                For i = 3145728 To CInt("&H37FFFF")
+            Case Is = 3670016     '3.5MB
+                For i = 3145728 To &H37FFFF
                     B_FILE_TOTAL += ROMDATA(i)
                 Next i
                 B_FILE_SUB += B_FILE_TOTAL
@@ -381,7 +381,7 @@ Partial Public Class Form1
         CRC判定(4) = True
 
         通番号(0) = "1"    '通し番号
-        If W_FILE.Length > CInt("&H200000") Then          '2Mbyteより大きい場合
+        If W_FILE.Length > &H200000 Then          '2Mbyteより大きい場合
             If SEC_E0_BO = True Then      'E00000セクターに後半部分書き込み
                 通番号(1) = "14"   '通し番号
             Else                    'C00000セクターに後半部分書き込み
@@ -397,15 +397,15 @@ Partial Public Class Form1
 
         IO基本設定()
 #Region ".隠しセクター復旧.C00000(Hidden Sector)クリア"
-        If デバイス読込(CInt("&HC00000")) = False Then
+        If デバイス読込(&HC00000) = False Then
             カセット交換ポート設定()
             カセット認識エラー = True
             Exit Sub
         End If
         LIST_MSG("No    ADR    SECTOR 処理内容")
         LIST_MSG(R_NO(通番号(0)) & "/" & 通番号(1) & " C00000 ブート 書込中")
-        隠しセクター書込(SEC_C0, CInt("&HC00000"))           '隠しセクター書き込み（C00000）
-        隠しセクター読込(CInt("&HC00000"))
+        隠しセクター書込(SEC_C0, &HC00000)           '隠しセクター書き込み（C00000）
+        隠しセクター読込(&HC00000)
         Dim UP_MSG As String
         UP_MSG = CRC計算(SEC_C0, 0, SEC_C0.Length - 1)
         Dim DL_MSG As String
@@ -424,13 +424,13 @@ Partial Public Class Form1
         If SEC_E0_BO = True Then
             LIST_MSG(R_NO(通番号(0)) & "/" & 通番号(1) & " E00000 ブート 書込中")
             IO基本設定()
-            If デバイス読込(CInt("&HE00000")) = False Then
+            If デバイス読込(&HE00000) = False Then
                 カセット交換ポート設定()
                 カセット認識エラー = True
                 Exit Sub
             End If
-            隠しセクター書込(SEC_E0, CInt("&HE00000"))  '隠しセクター書き込み（E00000）
-            隠しセクター読込(CInt("&HE00000"))
+            隠しセクター書込(SEC_E0, &HE00000)  '隠しセクター書き込み（E00000）
+            隠しセクター読込(&HE00000)
             UP_MSG = CRC計算(SEC_E0, 0, SEC_E0.Length - 1)
             DL_MSG = CRC計算(ReadData, 0, ReadData.Length - 1)
             If UP_MSG = DL_MSG Then
@@ -446,11 +446,11 @@ Partial Public Class Form1
 
         Dim W_FILE_00() As Byte
         Dim W_FILE_E0() As Byte
-        If W_FILE.Length > CInt("&H200000") Then          '2Mbyteより大きい場合
-            ReDim W_FILE_00(CInt("&H1FFFFF"))                   'C00000セクター書き込み用
-            ReDim W_FILE_E0(W_FILE.Length - CInt("&H200000") - 1)     'E00000セクター書き込み用
-            Array.Copy(W_FILE, 0, W_FILE_00, 0, CInt("&H200000"))
-            Array.Copy(W_FILE, CInt("&H200000"), W_FILE_E0, 0, W_FILE_E0.Length)
+        If W_FILE.Length > &H200000 Then          '2Mbyteより大きい場合
+            ReDim W_FILE_00(&H1FFFFF)                   'C00000セクター書き込み用
+            ReDim W_FILE_E0(W_FILE.Length - &H200000 - 1)     'E00000セクター書き込み用
+            Array.Copy(W_FILE, 0, W_FILE_00, 0, &H200000)
+            Array.Copy(W_FILE, &H200000, W_FILE_E0, 0, W_FILE_E0.Length)
         Else                                                '2Mbyte以下場合
             ReDim W_FILE_00(W_FILE.Length - 1)                  'C00000セクター書き込み用
             ReDim W_FILE_E0(0)                                  'E00000セクター書き込み用（ダミー）
@@ -458,9 +458,9 @@ Partial Public Class Form1
         End If
 
         プログレスバー設定1(0, W_FILE.Length - 1)
-        SFM書込(W_FILE_00, CInt("&HC00000"))
+        SFM書込(W_FILE_00, &HC00000)
         My.Application.DoEvents()
-        ROM_SRAM読込(&H0, CInt("&HC00000"), W_FILE_00.Length, 9, 0)      'ROM読込(CRC判定)
+        ROM_SRAM読込(&H0, &HC00000, W_FILE_00.Length, 9, 0)      'ROM読込(CRC判定)
         UP_MSG = CRC計算(W_FILE_00, 0, W_FILE_00.Length - 1)
         DL_MSG = CRC計算(ReadData, 0, ReadData.Length - 1)
         If UP_MSG = DL_MSG Then
@@ -472,10 +472,10 @@ Partial Public Class Form1
             CRC判定(2) = False
         End If
 
-        If W_FILE.Length > CInt("&H200000") Then          '2Mbyteより大きい場合
-            SFM書込(W_FILE_E0, CInt("&HE00000"))
+        If W_FILE.Length > &H200000 Then          '2Mbyteより大きい場合
+            SFM書込(W_FILE_E0, &HE00000)
             My.Application.DoEvents()
-            ROM_SRAM読込(&H0, CInt("&HE00000"), W_FILE_E0.Length, 9, 0)      'ROM読込(CRC判定)
+            ROM_SRAM読込(&H0, &HE00000, W_FILE_E0.Length, 9, 0)      'ROM読込(CRC判定)
             UP_MSG = CRC計算(W_FILE_E0, 0, W_FILE_E0.Length - 1)
             DL_MSG = CRC計算(ReadData, 0, ReadData.Length - 1)
             If UP_MSG = DL_MSG Then
@@ -492,12 +492,12 @@ Partial Public Class Form1
     End Sub
 
     Sub SRAMクリア()
-        ReDim WriteData(CInt("&H7FFF"))
+        ReDim WriteData(&H7FFF)
         LIST_MSG(R_NO(通番号(0)) & "/" & 通番号(1) & " 7E0000 セーブ クリア中")        'SRAMデータをクリア
         My.Application.DoEvents()
         プログレスバー設定1(0, WriteData.Length - 1)
-        SRAM_WRITE2(&H2, CInt("&H306000"), CInt("&H8000"), &H1, 9)
-        ROM_SRAM読込(&H2, CInt("&H306000"), CInt("&H8000"), 9, 0)      'ROM読込(CRC判定)
+        SRAM_WRITE2(&H2, &H306000, &H8000, &H1, 9)
+        ROM_SRAM読込(&H2, &H306000, &H8000, 9, 0)      'ROM読込(CRC判定)
         '----CRC32チェック-----
         Dim UP_MSG As String
         UP_MSG = CRC計算(WriteData, 0, WriteData.Length - 1)
@@ -522,23 +522,23 @@ Partial Public Class Form1
             Hidden_Sector_C0(i) = &HFF
             Hidden_Sector_E0(i) = &HFF
         Next i
-        Hidden_Sector_C0(&H1) = CByte(&H11)
-        Hidden_Sector_C0(&H3) = CByte(&H22)
-        Hidden_Sector_C0(&H5) = CByte(&H99)
-        Hidden_Sector_C0(&H7) = CByte(&H12)
-        Hidden_Sector_C0(&H9) = CByte(&H31)
-        Hidden_Sector_C0(&HB) = CByte(&H23)
-        Hidden_Sector_C0(&HD) = CByte(&H59)
-        Hidden_Sector_C0(&HF) = CByte(&H59)
+        Hidden_Sector_C0(&H1) = &H11
+        Hidden_Sector_C0(&H3) = &H22
+        Hidden_Sector_C0(&H5) = &H99
+        Hidden_Sector_C0(&H7) = &H12
+        Hidden_Sector_C0(&H9) = &H31
+        Hidden_Sector_C0(&HB) = &H23
+        Hidden_Sector_C0(&HD) = &H59
+        Hidden_Sector_C0(&HF) = &H59
 
         '隠しセクター計算
-        Dim i2, num, num2, num3 As Integer
+        Dim i2, Bブロック, Fブロック, MODE As Integer
         Dim ByteStr3, ByteStr2_2, ByteStr1_2, ByteStr0_2 As String
         Dim b3, b1, b0, X As Integer
         For i = 0 To CUNT - 1
-            num = Hidden_Sector(i, 2)      'b5 - b2   SRAM size
-            num2 = Hidden_Sector(i, 1)     'b7 - b5   ROM size(Mbit)
-            num3 = Hidden_Sector(i, 0)     'b9 - b8   contains number of sectors.
+            Bブロック = Hidden_Sector(i, 2)      'b5 - b2   SRAM size
+            Fブロック = Hidden_Sector(i, 1)     'b7 - b5   ROM size(Mbit)
+            MODE = Hidden_Sector(i, 0)     'b9 - b8   contains number of sectors.
 
             '-- byte3 --
             'b9 - b8   contains number of sectors.
@@ -550,14 +550,14 @@ Partial Public Class Form1
             'b7 - b6   boot data(flash / sram)
             'b5 - b2   SRAM size(Mbit, must be one bit on 4 / nibble)
             'b1 - b0   unknown(code writes 01 or 11).
-            If num = 0 Then
+            If Bブロック = 0 Then
                 ByteStr2_2 = "11"
-            ElseIf num = 1 Then
+            ElseIf Bブロック = 1 Then
                 ByteStr2_2 = "00"
-            ElseIf num >= 2 AndAlso num <= 4 Then
+            ElseIf Bブロック >= 2 AndAlso Bブロック <= 4 Then
                 '2,4
                 ByteStr2_2 = "01"
-            ElseIf num >= 5 AndAlso num <= 16 Then
+            ElseIf Bブロック >= 5 AndAlso Bブロック <= 16 Then
                 '8,16
                 ByteStr2_2 = "10"
             Else
@@ -568,21 +568,21 @@ Partial Public Class Form1
             'b7 - b5   ROM size(Mbit)
             'b4 - b2   game specific(never set)
             'b1 - b0   type of save type(unknown unused by bios)
-            If num2 = 1 Then
+            If Fブロック = 1 Then
                 ByteStr1_2 = "000"
-            ElseIf num2 = 2 Then
+            ElseIf Fブロック = 2 Then
                 ByteStr1_2 = "001"
-            ElseIf num2 = 3 Then
+            ElseIf Fブロック = 3 Then
                 ByteStr1_2 = "010"
-            ElseIf num2 = 4 Then
+            ElseIf Fブロック = 4 Then
                 ByteStr1_2 = "011"
-            ElseIf num2 = 5 Then
+            ElseIf Fブロック = 5 Then
                 ByteStr1_2 = "100"
-            ElseIf num2 = 6 Then
+            ElseIf Fブロック = 6 Then
                 ByteStr1_2 = "101"
-            ElseIf num2 = 7 Then
+            ElseIf Fブロック = 7 Then
                 ByteStr1_2 = "110"
-            ElseIf num2 = 8 Then
+            ElseIf Fブロック = 8 Then
                 ByteStr1_2 = "111"
             Else
                 ByteStr1_2 = "000"
@@ -592,9 +592,9 @@ Partial Public Class Form1
             'b7 - b6   unknown(code writes 00 or 01)
             'b5 - b2   game-specific(supported configuration / ROM type bits)
             'b1 - b0   contains number of sectors.
-            If num3 = 1 Then
+            If MODE = 1 Then
                 ByteStr0_2 = "00"
-            ElseIf num3 = 2 Then
+            ElseIf MODE = 2 Then
                 ByteStr0_2 = "01"
             Else
                 ByteStr0_2 = "00"
@@ -602,34 +602,30 @@ Partial Public Class Form1
 
             b3 = Convert.ToInt32(ByteStr0_2 & ByteStr3 & ByteStr1_2 & ByteStr2_2, 2)
 
-            If num = 0 Then
-                b1 = CInt("&HAA")
-                b0 = CInt("&HAA")
+            If Bブロック = 0 Then
+                b1 = &HAA
+                b0 = &HAA
             Else
-                If (num3 = 1) AndAlso (num > 0) Then
-                    b1 = CInt("&H29")
-                    b0 = CInt("&H4A")
-                ElseIf (num3 = 2) AndAlso (num > 0) Then
-                    b1 = CInt("&H61")
-                    b0 = CInt("&HA5")
+                If (MODE = 1) AndAlso (Bブロック > 0) Then
+                    b1 = &H29
+                    b0 = &H4A
+                ElseIf (MODE = 2) AndAlso (Bブロック > 0) Then
+                    b1 = &H61
+                    b0 = &HA5
                 End If
             End If
 
             If i = 0 Then
                 X = 0       'C00000〜
             Else
-                Dim a1, a0, b1_LOOP, b0_LOOP As Integer
-                a1 = 0
-                a0 = 0
-                b1_LOOP = 0
-                b0_LOOP = 0
+                Dim F開始, B開始 As Integer
+                F開始 = 0
+                B開始 = 0
                 For i2 = 0 To i - 1
-                    b1_LOOP = Hidden_Sector(i2, 1)
-                    b0_LOOP = Hidden_Sector(i2, 2)
-                    a1 = a1 + b1_LOOP
-                    a0 = a0 + b0_LOOP
+                    F開始 = F開始 + Hidden_Sector(i2, 1)
+                    B開始 = B開始 + Hidden_Sector(i2, 2)
                 Next i2
-                X = (a1 << 4) + (a0 And &HF)
+                X = (F開始 << 4) + (B開始 And &HF)
             End If
 
             Hidden_Sector_C0(0 + i * 8) = CByte(b3)
@@ -637,85 +633,82 @@ Partial Public Class Form1
             Hidden_Sector_C0(4 + i * 8) = CByte(b0)
             Hidden_Sector_C0(6 + i * 8) = CByte(X)
         Next i
-        Hidden_Sector_C0(&HF0) = CByte(&H83)
-        Hidden_Sector_C0(&HF1) = CByte(&H52)
-        Hidden_Sector_C0(&HF2) = CByte(&H83)
-        Hidden_Sector_C0(&HF3) = CByte(&H73)
-        Hidden_Sector_C0(&HF4) = CByte(&H81)
-        Hidden_Sector_C0(&HF5) = CByte(&H5B)
-        Hidden_Sector_C0(&HF6) = CByte(&H95)
-        Hidden_Sector_C0(&HF7) = CByte(&H69)
-        Hidden_Sector_C0(&HF8) = CByte(&H82)
-        Hidden_Sector_C0(&HF9) = CByte(&HC5)
-        Hidden_Sector_C0(&HFA) = CByte(&H82)
-        Hidden_Sector_C0(&HFB) = CByte(&HB7)
-        Hidden_Sector_C0(&HFC) = CByte(&H81)
-        Hidden_Sector_C0(&HFD) = CByte(&H49)
-        Hidden_Sector_C0(&HFE) = CByte(&H81)
-        Hidden_Sector_C0(&HFF) = CByte(&H49)
-        Hidden_Sector_E0(&H92) = CByte(&H55)
-        Hidden_Sector_E0(&H93) = CByte(&H0)
-        Hidden_Sector_E0(&HA6) = CByte(&H55)
-        Hidden_Sector_E0(&HA7) = CByte(&H0)
-        Hidden_Sector_E0(&HB6) = CByte(&H55)
-        Hidden_Sector_E0(&HB7) = CByte(&H0)
+        Hidden_Sector_C0(&HF0) = &H83
+        Hidden_Sector_C0(&HF1) = &H52
+        Hidden_Sector_C0(&HF2) = &H83
+        Hidden_Sector_C0(&HF3) = &H73
+        Hidden_Sector_C0(&HF4) = &H81
+        Hidden_Sector_C0(&HF5) = &H5B
+        Hidden_Sector_C0(&HF6) = &H95
+        Hidden_Sector_C0(&HF7) = &H69
+        Hidden_Sector_C0(&HF8) = &H82
+        Hidden_Sector_C0(&HF9) = &HC5
+        Hidden_Sector_C0(&HFA) = &H82
+        Hidden_Sector_C0(&HFB) = &HB7
+        Hidden_Sector_C0(&HFC) = &H81
+        Hidden_Sector_C0(&HFD) = &H49
+        Hidden_Sector_C0(&HFE) = &H81
+        Hidden_Sector_C0(&HFF) = &H49
+        Hidden_Sector_E0(&H92) = &H55
+        Hidden_Sector_E0(&H93) = &H0
+        Hidden_Sector_E0(&HA6) = &H55
+        Hidden_Sector_E0(&HA7) = &H0
+        Hidden_Sector_E0(&HB6) = &H55
+        Hidden_Sector_E0(&HB7) = &H0
     End Sub
 
     'マルチメニュー
     Public Sub マルチメニュー(ByVal CUNT As Integer)
 
-        If SFM_FILE_CONB(CInt("&H60000")) = &HFF Then
+        If SFM_FILE_CONB(&H60000) = &HFF Then
             INDEX_MENU()
         End If
         Dim i As Integer
-        For i = CInt("&H62000") To CInt("&H6FFFF")
-            SFM_FILE_CONB(i) = CByte(&HFF)
+        For i = &H62000 To &H6FFFF
+            SFM_FILE_CONB(i) = &HFF
         Next i
         For i = 1 To CUNT - 1
-            SFM_FILE_CONB(CInt("&H60000") + i * CInt("&H2000")) = CByte(i)
-            Dim i2, i3, num, num2 As Integer
-            num = 0
-            num2 = 0
-            Dim num4, num5 As Integer
+            SFM_FILE_CONB(&H60000 + i * &H2000) = CByte(i)
+            Dim i2, i3, F開始, B開始 As Integer
+            F開始 = 0
+            B開始 = 0
             For i2 = 0 To i - 1
-                num4 = Hidden_Sector(i2, 1)
-                num5 = Hidden_Sector(i2, 2)
-                num = num + num4
-                num2 = num2 + num5
+                F開始 = F開始 + Hidden_Sector(i2, 1)
+                B開始 = B開始 + Hidden_Sector(i2, 2)
             Next i2
-            SFM_FILE_CONB(CInt("&H60001") + i * CInt("&H2000")) = CByte(num)
-            SFM_FILE_CONB(CInt("&H60002") + i * CInt("&H2000")) = CByte(num2)
-            SFM_FILE_CONB(CInt("&H60003") + i * CInt("&H2000")) = CByte(Hidden_Sector(i, 1) * 4)
-            SFM_FILE_CONB(CInt("&H60004") + i * CInt("&H2000")) = CByte(0)
+            SFM_FILE_CONB(&H60001 + i * &H2000) = CByte(F開始)
+            SFM_FILE_CONB(&H60002 + i * &H2000) = CByte(B開始)
+            SFM_FILE_CONB(&H60003 + i * &H2000) = CByte(Hidden_Sector(i, 1) * 4)
+            SFM_FILE_CONB(&H60004 + i * &H2000) = 0
             If Hidden_Sector(i, 2) = 16 Then
-                SFM_FILE_CONB(CInt("&H60005") + i * CInt("&H2000")) = CByte(0)
-                SFM_FILE_CONB(CInt("&H60006") + i * CInt("&H2000")) = CByte(1)
+                SFM_FILE_CONB(&H60005 + i * &H2000) = 0
+                SFM_FILE_CONB(&H60006 + i * &H2000) = 1
             Else
-                SFM_FILE_CONB(CInt("&H60005") + i * CInt("&H2000")) = CByte(Hidden_Sector(i, 2) * 16)
-                SFM_FILE_CONB(CInt("&H60006") + i * CInt("&H2000")) = CByte(0)
+                SFM_FILE_CONB(&H60005 + i * &H2000) = CByte(Hidden_Sector(i, 2) * 16)
+                SFM_FILE_CONB(&H60006 + i * &H2000) = 0
             End If
-            SFM_FILE_CONB(CInt("&H60007") + i * CInt("&H2000")) = CByte(AscW("S"))
-            SFM_FILE_CONB(CInt("&H60008") + i * CInt("&H2000")) = CByte(AscW("H"))
-            SFM_FILE_CONB(CInt("&H60009") + i * CInt("&H2000")) = CByte(AscW("V"))
-            SFM_FILE_CONB(CInt("&H6000A") + i * CInt("&H2000")) = CByte(AscW("C"))
-            SFM_FILE_CONB(CInt("&H6000B") + i * CInt("&H2000")) = CByte(AscW("-"))
+            SFM_FILE_CONB(&H60007 + i * &H2000) = CByte(AscW("S"))
+            SFM_FILE_CONB(&H60008 + i * &H2000) = CByte(AscW("H"))
+            SFM_FILE_CONB(&H60009 + i * &H2000) = CByte(AscW("V"))
+            SFM_FILE_CONB(&H6000A + i * &H2000) = CByte(AscW("C"))
+            SFM_FILE_CONB(&H6000B + i * &H2000) = CByte(AscW("-"))
             For i3 = 0 To 3
-                SFM_FILE_CONB(CInt("&H6000C") + i3 + i * CInt("&H2000")) = SMC_GAME_CODE(i, i3)
+                SFM_FILE_CONB(&H6000C + i3 + i * &H2000) = SMC_GAME_CODE(i, i3)
             Next i3
-            SFM_FILE_CONB(CInt("&H60010") + i * CInt("&H2000")) = CByte(AscW("-"))
-            SFM_FILE_CONB(CInt("&H60011") + i * CInt("&H2000")) = CByte(AscW(" "))
-            SFM_FILE_CONB(CInt("&H60012") + i * CInt("&H2000")) = CByte(AscW(" "))
+            SFM_FILE_CONB(&H60010 + i * &H2000) = CByte(AscW("-"))
+            SFM_FILE_CONB(&H60011 + i * &H2000) = CByte(AscW(" "))
+            SFM_FILE_CONB(&H60012 + i * &H2000) = CByte(AscW(" "))
             Dim i4, i5 As Integer
             For i4 = 0 To 43
-                SFM_FILE_CONB(CInt("&H60013") + i * CInt("&H2000") + i4) = CByte(0)
+                SFM_FILE_CONB(&H60013 + i * &H2000 + i4) = 0
             Next i4
             Dim B_FILE() As Byte
             B_FILE = System.Text.Encoding.GetEncoding("sjis").GetBytes(TextBox_bitmap(i).Text)
             For i5 = 0 To B_FILE.Length - 1
-                SFM_FILE_CONB(CInt("&H60013") + i * CInt("&H2000") + i5) = CByte(B_FILE(i5))
+                SFM_FILE_CONB(&H60013 + i * &H2000 + i5) = CByte(B_FILE(i5))
             Next i5
-            For i4 = 0 To CInt("&H17F")
-                SFM_FILE_CONB(CInt("&H6003F") + i4 + i * CInt("&H2000")) = CByte(0)
+            For i4 = 0 To &H17F
+                SFM_FILE_CONB(&H6003F + i4 + i * &H2000) = 0
             Next i4
             Dim i6, i7 As Integer
             i6 = 0
@@ -725,15 +718,15 @@ Partial Public Class Form1
                     ビットマップ配列(1, B_FILE, SFM_FILE_CONB, i6, i, i7, 0, 0)
                 ElseIf B_FILE(i7) >= &H81 AndAlso B_FILE(i7) <= &H9F Then
                     '$8140-$9FFC
-                    ビットマップ配列(2, B_FILE, SFM_FILE_CONB, i6, i, i7, CInt("&H1800"), CInt("&H81"))
+                    ビットマップ配列(2, B_FILE, SFM_FILE_CONB, i6, i, i7, &H1800, &H81)
                     i7 = i7 + 1
                 ElseIf B_FILE(i7) >= &HE0 AndAlso B_FILE(i7) <= &HEA Then
                     '$E040-EAA4
-                    ビットマップ配列(2, B_FILE, SFM_FILE_CONB, i6, i, i7, CInt("&H24600"), CInt("&HE0"))
+                    ビットマップ配列(2, B_FILE, SFM_FILE_CONB, i6, i, i7, &H24600, &HE0)
                     i7 = i7 + 1
                 ElseIf B_FILE(i7) = &HFA Then
                     '$FA40〜
-                    ビットマップ配列(2, B_FILE, SFM_FILE_CONB, i6, i, i7, CInt("&H30C00"), CInt("&HFA"))
+                    ビットマップ配列(2, B_FILE, SFM_FILE_CONB, i6, i, i7, &H30C00, &HFA)
                     i7 = i7 + 1
                 Else
                     ビットマップ配列(3, B_FILE, SFM_FILE_CONB, i6, i, i7, 0, 0)
