@@ -319,7 +319,7 @@ Partial Public Class Form1
     ''' row selected, and anything unrecognized adds one "不明" row with the dump and save groups
     ''' disabled.
     ''' </summary>
-    Private Sub Button_ROM読込_Click(sender As Object, e As EventArgs) Handles Button_ROM情報取得.Click
+    Private Sub Button_ROM情報取得_Click(sender As Object, e As EventArgs) Handles Button_ROM情報取得.Click
 
         リストクリアROM情報()
         IO基本設定()
@@ -728,7 +728,6 @@ Partial Public Class Form1
         One_Command(2 ^ 13 + 2 ^ 10, 5, &HF, 7)
 
         Dim REGION As Byte
-        Dim REGION_N As Byte
         ' REGION is the total size of the slots before the selected one, in 512 KiB units. If
         ' slots 0 and 1 hold 1 and 2 units, slot 2 starts at 12,582,912 + 3 * 524,288 =
         ' 14,155,776.
@@ -737,8 +736,7 @@ Partial Public Class Form1
         Else
             For R = 0 To SP_INDEX - 1
 
-                REGION_N = Hideen_F_SIZE(R)
-                REGION = REGION + REGION_N
+                REGION = REGION + Hideen_F_SIZE(R)
 
             Next
         End If
@@ -796,16 +794,15 @@ Partial Public Class Form1
             FILE_その他 = "sfcファイル|*.sfc"
         End If
 
-        ' 6 is the Yes result, so the file is saved without asking unless the sum fails on a title
-        ' other than MENU PROGRAM.
-        Dim MB_答え As Integer = 6
+        ' The file is saved without asking unless the sum fails on a title other than MENU PROGRAM.
+        Dim MB_答え As Integer = vbYes
         If TITLE <> "MENU PROGRAM" Then
             If サムNG = True Then
-                MB_答え = MsgBox("サム不一致です。" & vbCrLf & "保存しますか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, MsgBoxStyle), "サム不一致")
+                MB_答え = MsgBox("サム不一致です。" & vbCrLf & "保存しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, "サム不一致")
             End If
         End If
 
-        If MB_答え = 6 Then
+        If MB_答え = vbYes Then
             ファイル保存(ReadData, TITLE, FILE_その他)
         End If
 

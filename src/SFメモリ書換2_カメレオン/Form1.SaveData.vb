@@ -17,9 +17,9 @@ Partial Public Class Form1
     End Sub
 
     '-----------------------------------------
-    'SRAM読込(SRAM→バッファに保存)           :Form1.vb                                          (Part:7)
+    'SRAM読込(SRAM→バッファに保存)
     '-----------------------------------------
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button_SRAM読込.Click
+    Private Sub Button_SRAM読込_Click(sender As System.Object, e As System.EventArgs) Handles Button_SRAM読込.Click
         Dim AF As String
 
         If ListView_SFM_MENU.SelectedItems.Count = 0 Then           '未選択の場合はエラー
@@ -88,9 +88,8 @@ Partial Public Class Form1
         LIST_MSG("")                                                      '空行
 
         If CheckBox_保存.Checked = True Then                      '自動保存するか
-            ' 6 is the value of vbYes. A matching read is saved without asking, and the user is
-            ' only asked on a CRC mismatch.
-            Dim Msg As Integer = 6
+            ' A matching read is saved without asking, and the user is only asked on a CRC mismatch.
+            Dim Msg As Integer = vbYes
             If Chk = True Then
                 Msg = MsgBox("CRC32不一致です。" & vbCrLf &
                              "保存しますか？", vbQuestion + vbYesNo + vbCritical, "CRC32不一致")
@@ -105,9 +104,9 @@ Partial Public Class Form1
     End Sub
 
     '-----------------------------------------
-    'SRAM書込(バッファに保存したSRAMデータをSRAMへ上書き)           :Form1.vb                                          (Part:7)
+    'SRAM書込(バッファに保存したSRAMデータをSRAMへ上書き)
     '-----------------------------------------
-    Private Sub Button_書込_Click(sender As System.Object, e As System.EventArgs) Handles Button_SRAM書込.Click
+    Private Sub Button_SRAM書込_Click(sender As System.Object, e As System.EventArgs) Handles Button_SRAM書込.Click
         If ListView_SFM_MENU.SelectedItems.Count = 0 Then           '未選択の場合はエラー
             MsgBox("タイトルを選択してください。", vbExclamation + vbOKOnly, "選択エラー")
             Exit Sub
@@ -138,9 +137,9 @@ Partial Public Class Form1
         Call IO基本設定()
         Call One_Command(&H2400, 128 + Select_No, 15, 7)                '選択番号をBrawn32ボードに転送
         '--------------------------------------------------------------------
-        ReDim ReadData(1 - 1)
+        ReDim ReadData(0)
         ' Only the first byte of this buffer is filled, and only one byte is sent.
-        Dim Cmd_Bytes1() As Byte = New Byte(65 - 1) {}
+        Dim Cmd_Bytes1() As Byte = New Byte(64) {}
         Call カメレオン入出力ポート設定(&HFE)                             '出力設定 下位、上位 
         Call カメレオン制御ポート設定(9)
         Call アドレス設定(&H8000)

@@ -57,7 +57,7 @@ Public Class 書込設定
     ''' Runs on every close, title-bar button included, and never checks a result, so edits are
     ''' always kept. Text is written back unchecked, empty included.
     ''' </summary>
-    Private Sub Form2_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub 書込設定_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         My.Settings.h_s_p_TF = Me.CBox_隠しセクター_年月日.Checked
         My.Settings.h_s_p_01 = Me.TextBox_HS_01.Text
         My.Settings.h_s_p_03 = Me.TextBox_HS_03.Text
