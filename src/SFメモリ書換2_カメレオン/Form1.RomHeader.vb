@@ -34,7 +34,6 @@ Partial Public Class Form1
         End If
         'テキストボックスの表示-----------------------------------------
 
-        '[Step 1]
         'SMC/Game Doctor/SF ヘッダ(512Byte)の分の処理
         If ROM_FILE.Length Mod 4096 = 512 Then
 
@@ -54,7 +53,6 @@ Partial Public Class Form1
         End If
 
 
-        '[Step 2]
         'ファイルサイズのチェック
 
         '異常なファイルのエラー
@@ -80,7 +78,6 @@ Partial Public Class Form1
             Return 'Sub読み込みの完全終了
         End If
 
-        '[Step 3]
         'ヘッダ処理
         Dim ROM_TITLE As String = SNES_ROM_TITLE(ROM_FILE, &H7FC0, 20, INDEX) 'タイトル
         Select Case ROM_TITLE
@@ -514,11 +511,8 @@ Partial Public Class Form1
         ' Any INDEX of 0 or below, including -1, reads slot 0 only.
         If INDEX > 0 Then
             For Ai As Integer = 0 To INDEX
-                Dim Fブロック As Integer, Bブロック As Integer
-                Fブロック = Hidden_Sector(Ai, 1)
-                Bブロック = Hidden_Sector(Ai, 2)
-                FBLOCK += Fブロック
-                RAM += Bブロック
+                FBLOCK += Hidden_Sector(Ai, 1)
+                RAM += Hidden_Sector(Ai, 2)
             Next
         Else
             FBLOCK = Hidden_Sector(0, 1)
@@ -578,8 +572,6 @@ Partial Public Class Form1
 
         If TITLE.Length > 14 Then
             ReDim Preserve TITLE(13)
-        Else
-            ReDim Preserve TITLE(TITLE.Length - 1)
         End If
 
         Dim BS_SHUU(20) As Byte

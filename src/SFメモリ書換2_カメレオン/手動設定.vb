@@ -198,7 +198,7 @@ Public Class 手動設定
 
     Public Sub ヘッダ編集()
 
-        Dim data_HEADER_TITLE As Integer
+        Dim data_MODE As Integer
         Dim data_CARTRIDGE_SYSTEM As Integer
         Dim data_ROM_SIZE As Integer
         Dim data_SRAM_SIZE As Integer
@@ -235,10 +235,6 @@ Public Class 手動設定
                 s = s.Remove(s.Length - 1)
             Loop
             byteArray = System.Text.Encoding.GetEncoding(932).GetBytes(s)
-        Else
-            ' Keeps the array at its own length. When called from Button_OK_Click the title is not
-            ' empty, because エラー rejects an empty title.
-            ReDim Preserve byteArray(byteArray.Length - 1)
         End If
 
         For i = 0 To byteArray.Length - 1
@@ -246,13 +242,13 @@ Public Class 手動設定
         Next
 
         If ComboBox_MODE_手動.SelectedIndex = 1 Then
-            data_HEADER_TITLE = &H20 'SLOW LoROM (低速スキップ)	
+            data_MODE = &H20 'SLOW LoROM (低速スキップ)	
         ElseIf ComboBox_MODE_手動.SelectedIndex = 2 Then
-            data_HEADER_TITLE = &H30 'FAST LoROM (高速スキップ)	
+            data_MODE = &H30 'FAST LoROM (高速スキップ)	
         ElseIf ComboBox_MODE_手動.SelectedIndex = 3 Then
-            data_HEADER_TITLE = &H21 'SLOW HiROM (低速リニア)	
+            data_MODE = &H21 'SLOW HiROM (低速リニア)	
         ElseIf ComboBox_MODE_手動.SelectedIndex = 4 Then
-            data_HEADER_TITLE = &H31 'FAST HiROM (高速リニア)	
+            data_MODE = &H31 'FAST HiROM (高速リニア)	
         End If
 
         If ComboBox_CHIPSET_手動.SelectedIndex = 1 Then
@@ -351,7 +347,7 @@ Public Class 手動設定
 
         ' Mode byte: the high nibble 2 or 3 picks SLOW or FAST, and the low nibble 0 or 1 picks
         ' LoROM or HiROM.
-        HEAD_MANU(21) = CByte(data_HEADER_TITLE)  '0x15 0x20//0x30//0x21//0x31
+        HEAD_MANU(21) = CByte(data_MODE)  '0x15 0x20//0x30//0x21//0x31
         HEAD_MANU(22) = CByte(data_CARTRIDGE_SYSTEM) '0x16
         ' ROM size code grows by one for each doubling: &H7 is 128 KB and &HC is 4096 KB.
         HEAD_MANU(23) = CByte(data_ROM_SIZE)  '0x17
@@ -367,12 +363,10 @@ Public Class 手動設定
         Me.Close()
     End Sub
 
-    Private Sub TextBox_曲名_TextChanged(sender As Object, e As EventArgs) Handles TextBox_ROM_TITLE_手動.TextChanged
+    Private Sub TextBox_ROM_TITLE_手動_TextChanged(sender As Object, e As EventArgs) Handles TextBox_ROM_TITLE_手動.TextChanged
         '文字数を数える。
         Dim len As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(TextBox_ROM_TITLE_手動.Text)
-        Dim lenn As Single
-        lenn = CType(CType(len.ToString, Single), Single)
-        Label_文字数.Text = "[" & lenn & "]"
+        Label_文字数.Text = "[" & len & "]"
     End Sub
 
     Private Sub ListView_テンプレート_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView_テンプレート.SelectedIndexChanged
@@ -380,9 +374,9 @@ Public Class 手動設定
             Exit Sub
         End If
 
-        Dim num As Integer = ListView_テンプレート.SelectedItems(0).Index
+        Dim Select_No As Integer = ListView_テンプレート.SelectedItems(0).Index
 
-        If num = 0 Then
+        If Select_No = 0 Then
             Exit Sub
         End If
 
@@ -390,7 +384,7 @@ Public Class 手動設定
         Dim s As String = sr.ReadLine()
         Dim strr() As String
 
-        For カウンタ As Integer = 0 To num - 1
+        For カウンタ As Integer = 0 To Select_No - 1
             s = sr.ReadLine()
         Next
 
@@ -401,7 +395,7 @@ Public Class 手動設定
         ' stays as chosen from ROMサイズ手動.
         Dim title As String = strr(1)
         ' Adding the "&H" prefix makes CInt parse the field as hex, e.g. "31" gives &H31.
-        Dim header_title As Integer = CInt("&H" & strr(2))
+        Dim header_mode As Integer = CInt("&H" & strr(2))
         Dim header_cartrige_system As Integer = CInt("&H" & strr(3))
         Dim header_sram_size As Integer = CInt("&H" & strr(5))
         Dim header_release As Integer = CInt("&H" & strr(6))
@@ -409,7 +403,7 @@ Public Class 手動設定
         Dim header_ver As Integer = CInt("&H" & strr(8))
         sr.Close()
 
-        Dim num_header_title As Integer
+        Dim num_header_mode As Integer
         Dim num_header_cartrige_system As Integer
         Dim num_header_sram_size As Integer
         Dim num_header_release As Integer
@@ -418,16 +412,16 @@ Public Class 手動設定
 
         ' Each template code is mapped to its combo index. A code not in the list falls back to a
         ' fixed default index.
-        If header_title = &H20 Then
-            num_header_title = 1
-        ElseIf header_title = &H30 Then
-            num_header_title = 2
-        ElseIf header_title = &H21 Then
-            num_header_title = 3
-        ElseIf header_title = &H31 Then
-            num_header_title = 4
+        If header_mode = &H20 Then
+            num_header_mode = 1
+        ElseIf header_mode = &H30 Then
+            num_header_mode = 2
+        ElseIf header_mode = &H21 Then
+            num_header_mode = 3
+        ElseIf header_mode = &H31 Then
+            num_header_mode = 4
         Else
-            num_header_title = 1
+            num_header_mode = 1
         End If
 
         If header_cartrige_system = &H0 Then
@@ -496,7 +490,7 @@ Public Class 手動設定
         End If
 
         TextBox_ROM_TITLE_手動.Text = title
-        ComboBox_MODE_手動.SelectedIndex = num_header_title
+        ComboBox_MODE_手動.SelectedIndex = num_header_mode
         ComboBox_CHIPSET_手動.SelectedIndex = num_header_cartrige_system
         ComboBox_SRAM_手動.SelectedIndex = num_header_sram_size
         ComboBox_RELESE_手動.SelectedIndex = num_header_release
