@@ -5,8 +5,8 @@ Public Class ROM読込
         Dim MODE As Integer
         Dim sfc_r_addr As Integer
         Dim sfc_r_size As Integer
-        Dim ret As Integer
-        Dim str As String
+        Dim WCOR As Integer
+        Dim CRC As String
 
         'リストクリア
         If CheckBox_リストクリア.Checked = True Then
@@ -42,16 +42,16 @@ Public Class ROM読込
 
         If (RadioButton_CNT09.Checked) Then
             '    OE=L / CS=L
-            ret = &H9
+            WCOR = &H9
         ElseIf (RadioButton_CNT0B.Checked) Then
             '    CS=L
-            ret = &HB
+            WCOR = &HB
         ElseIf (RadioButton_CNT0D.Checked) Then
             '    OE=L
-            ret = &HD
+            WCOR = &HD
         End If
 
-        ROM_SRAM読込(MODE, sfc_r_addr, sfc_r_size, ret, 0)
+        ROM_SRAM読込(MODE, sfc_r_addr, sfc_r_size, WCOR, 0)
 
 
         If (CheckBox_バイナル表示.Checked) Then
@@ -59,9 +59,9 @@ Public Class ROM読込
         End If
 
         ' The CRC covers the whole ReadData buffer, from index 0 to its last element.
-        str = CRC計算(ReadData, 0, ReadData.Length - 1)
+        CRC = CRC計算(ReadData, 0, ReadData.Length - 1)
 
-        Label_R_SFC.Text = str
+        Label_R_SFC.Text = CRC
 
         'write log
         Dim arr(0) As String
@@ -70,8 +70,7 @@ Public Class ROM読込
         If (0 < Form1.ListView1.Items.Count) Then
             Form1.ListView1.EnsureVisible(Form1.ListView1.Items.Count - 1)
         End If
-        Dim kik As Integer = &HE0
-        カメレオン入出力ポート設定(kik)
+        カメレオン入出力ポート設定(&HE0)
     End Sub
 
     ''' <summary>

@@ -38,10 +38,10 @@ Public Class ブートセクター情報
         Label_出荷日.Text = kasset_bi
         Label_出荷時間.Text = kasset_jikan
 
-        Dim Fblock_su(7) As Integer
-        Dim Fstart_p(7) As Integer
-        Dim rom_mode(7) As String
         Dim Bblock_su(7) As Integer
+        Dim Fblock_su(7) As Integer
+        Dim rom_mode(7) As String
+        Dim Fstart_p(7) As Integer
         Dim Bstart_p(7) As Integer
 
         'ブートセクターの情報を読み込む
@@ -58,24 +58,22 @@ Public Class ブートセクター情報
 
                     ' Codes 0 to 3 give 1, 4, 16 and 0 blocks. Any other code also leaves 0.
                     Case &H0
-                        Fblock_su(i) = 1
+                        Bblock_su(i) = 1
                     Case &H1
-                        Fblock_su(i) = 4
+                        Bblock_su(i) = 4
                     Case &H2
-                        Fblock_su(i) = 16
+                        Bblock_su(i) = 16
                     Case &H3
-                        Fblock_su(i) = 0
+                        Bblock_su(i) = 0
                 End Select
                 ' Shown one-based, so a stored 0 appears as 1.
-                Fstart_p(i) = hou(1) + 1
+                Fblock_su(i) = hou(1) + 1
                 rom_mode(i) = If(hou(2) = 0, "LoROM", "HiROM")
-                Bblock_su(i) = hou(3)
+                Fstart_p(i) = hou(3)
                 Bstart_p(i) = hou(4)
 
                 '' LISTに表示
-                ' From Hideen_MRS, Fstart_p holds the F block count, Bblock_su the F start and
-                ' Fblock_su the B block count; each goes under its own column.
-                Dim item() As String = {i, Fstart_p(i), Bblock_su(i), Fblock_su(i), Bstart_p(i), rom_mode(i)}
+                Dim item() As String = {i, Fblock_su(i), Fstart_p(i), Bblock_su(i), Bstart_p(i), rom_mode(i)}
                 Me.ListView_ブートセクター.Items.Add(New ListViewItem(item))
             End If
         Next

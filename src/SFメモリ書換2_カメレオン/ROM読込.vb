@@ -67,9 +67,7 @@ Public Class ROM読込
         Call Form1.ListView1.Items.Add(New ListViewItem(LISTCOLUMN))
         If Form1.ListView1.Items.Count > 0 Then Form1.ListView1.EnsureVisible(Form1.ListView1.Items.Count - 1)
 
-        Dim OPDATA As Integer = &HE0
-
-        Call カメレオン入出力ポート設定(OPDATA)
+        Call カメレオン入出力ポート設定(&HE0)
 
     End Sub
 

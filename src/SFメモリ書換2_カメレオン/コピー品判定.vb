@@ -168,7 +168,7 @@ Public Class コピー品判定
             If ReadData(2 + (ich * 8)) <> 0 Then
                 If ReadData(2 + (ich * 8)) <> 255 Then
                     Dim 隠しセクターio(4) As Integer
-                    隠しセクターio = CType(Hideen_MRS(ich * 8), Integer())
+                    隠しセクターio = Hideen_MRS(ich * 8)
                     ' The stored field is one less than the count shown; a stored 3 is listed as
                     ' 4.
                     Fブロック数(ich) = 隠しセクターio(1) + 1

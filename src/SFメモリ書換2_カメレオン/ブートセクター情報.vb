@@ -52,8 +52,8 @@ Public Class ブートセクター情報
         Label_出荷時間.Text = 出荷時間
 
 
-        Dim ブートブロック数(7) As Integer
-        Dim ブートブロック開始位置(7) As Integer
+        Dim Bブロック数(7) As Integer
+        Dim Fブロック数(7) As Integer
         Dim マッピング(7) As String
         Dim Fブロック開始位置(7) As Integer
         Dim Bブロック開始位置(7) As Integer
@@ -67,17 +67,17 @@ Public Class ブートセクター情報
 
                 ' Codes 0 to 3 give 1, 4, 16 and 0 blocks; any other code leaves the count at 0.
                 If 隠しセクタ(0) = &H0 Then
-                    ブートブロック数(i) = 1
+                    Bブロック数(i) = 1
                 ElseIf 隠しセクタ(0) = &H1 Then
-                    ブートブロック数(i) = 4
+                    Bブロック数(i) = 4
                 ElseIf 隠しセクタ(0) = &H2 Then
-                    ブートブロック数(i) = 16
+                    Bブロック数(i) = 16
                 ElseIf 隠しセクタ(0) = &H3 Then
-                    ブートブロック数(i) = 0
+                    Bブロック数(i) = 0
                 End If
 
 
-                ブートブロック開始位置(i) = 隠しセクタ(1) + 1
+                Fブロック数(i) = 隠しセクタ(1) + 1
 
                 If 隠しセクタ(2) = 0 Then
                     マッピング(i) = "LoROM"
@@ -90,7 +90,7 @@ Public Class ブートセクター情報
 
                 ' ListView fills columns by position, so this array's order decides which header
                 ' each value appears under.
-                Dim rowcontents() As String = {i, ブートブロック開始位置(i), Fブロック開始位置(i), ブートブロック数(i), Bブロック開始位置(i), マッピング(i)}
+                Dim rowcontents() As String = {i, Fブロック数(i), Fブロック開始位置(i), Bブロック数(i), Bブロック開始位置(i), マッピング(i)}
                 ListView_ブートセクター.Items.Add(New System.Windows.Forms.ListViewItem(rowcontents))
 
 
