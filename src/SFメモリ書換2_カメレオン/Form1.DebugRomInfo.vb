@@ -2,14 +2,6 @@ Namespace SFメモリ書換2_カメレオン
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "グローバル変数"
-
-    '-BOF section-1:
-
-    '-EOF section-1:
-
-#End Region
-
 #Region "デバッグメニュー処理"
 
 #Region "Debug MPU"

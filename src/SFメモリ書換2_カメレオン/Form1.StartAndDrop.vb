@@ -197,14 +197,14 @@ Partial Public Class Form1
     Private Sub カメレオンＵＳＢファームウエア読込()
 
         Dim abin() As Byte
-        abin = My.Resources.GPFWF128.Clone
+        abin = My.Resources.GPFWF128
 
         ' ReDim Preserve to upper bound 4096 always yields 4097 bytes. A shorter resource is
         ' padded with zeros and a longer one is cut off, so fw_bin keeps the size it was declared
         ' with.
         ReDim Preserve abin(4096)
 
-        fw_bin = CType(abin.Clone, Byte())
+        fw_bin = abin
 
     End Sub
 
@@ -246,10 +246,7 @@ Partial Public Class Form1
         ' throws if the log is empty.
         Dim ix As Integer = ListView1.Items.Count - 1
 
-        Dim ix_item As New ListViewItem
-        ix_item = ListView1.Items.Item(ix)
-
-        ListView1.Items.Remove(ix_item)
+        ListView1.Items.Remove(ListView1.Items.Item(ix))
 
 
         ' A return value of 0 counts as success. Any other value leaves オープンＳＷ and the menus as
@@ -568,22 +565,13 @@ Partial Public Class Form1
         'バイナリデータ読込み
         ReDim ROM_FILE(fstr.Length - 1)
         Dim brLoad = New IO.BinaryReader(fstr)
-        Dim Data = brLoad.Read(ROM_FILE, 0, ROM_FILE.Length)
+        brLoad.Read(ROM_FILE, 0, ROM_FILE.Length)
         brLoad.Close()
 
         fstr.Close()
         file_read = ROM_FILE
 
-        Exit Function
-
-
     End Function
-
-#Region "Form1変数宣言"
-
-
-
-#End Region
 
 End Class
 End Namespace

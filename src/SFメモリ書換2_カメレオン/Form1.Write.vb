@@ -92,13 +92,6 @@ Partial Public Class Form1
     End Sub
 #End Region
 
-#Region "SFメモリカード書換.書換中管理"
-#End Region
-
-#Region "CRC32判定"
-
-#End Region
-
     '復号処理
     Public Function BS_ROM_SIZE(ByVal ROM_FILE() As Byte, ByVal ADDR As Integer, ByVal INDEX As Integer)
         Select Case ROM_FILE(ADDR)
