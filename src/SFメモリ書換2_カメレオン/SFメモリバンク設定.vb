@@ -40,10 +40,10 @@ Public Class SFメモリバンク設定
             Hex(ReadData(8)).PadLeft(2, "0"c) + " " + Hex(ReadData(9)).PadLeft(2, "0"c) + " " + Hex(ReadData(10)).PadLeft(2, "0"c) + " " + Hex(ReadData(11)).PadLeft(2, "0"c) + " " + _
             Hex(ReadData(12)).PadLeft(2, "0"c) + " " + Hex(ReadData(13)).PadLeft(2, "0"c) + " " + Hex(ReadData(14)).PadLeft(2, "0"c) + " " + Hex(ReadData(15)).PadLeft(2, "0"c)}
 
-        Form1.ListView1.Items.Add(New ListViewItem((list_data)))
+        Form1.ListView1.Items.Add(New ListViewItem(list_data))
         ' An empty row separates each result in the list.
         list_data1 = {""}
-        Form1.ListView1.Items.Add(New ListViewItem((list_data1)))
+        Form1.ListView1.Items.Add(New ListViewItem(list_data1))
         Form1.ListView1.EnsureVisible(Form1.ListView1.Items.Count - 1)
 
 
