@@ -531,7 +531,7 @@ Partial Public Class Form1
         For i = 0 To CUNT - 1
             Bブロック = Hidden_Sector(i, 2)      'b5 - b2   SRAM size
             Fブロック = Hidden_Sector(i, 1)     'b7 - b5   ROM size(Mbit)
-            MODE = Hidden_Sector(i, 0)     'b9 - b8   contains number of sectors.
+            MODE = Hidden_Sector(i, 0)     'byte0 b1 - b0   1:LoROM 2:HiROM
 
             '-- byte3 --
             'b9 - b8   contains number of sectors.
@@ -698,7 +698,7 @@ Partial Public Class Form1
             Dim B_FILE() As Byte
             B_FILE = System.Text.Encoding.GetEncoding("sjis").GetBytes(TextBox_bitmap(i).Text)
             For i5 = 0 To B_FILE.Length - 1
-                SFM_FILE_CONB(&H60013 + i * &H2000 + i5) = CByte(B_FILE(i5))
+                SFM_FILE_CONB(&H60013 + i * &H2000 + i5) = B_FILE(i5)
             Next i5
             For i4 = 0 To &H17F
                 SFM_FILE_CONB(&H6003F + i4 + i * &H2000) = 0
